@@ -22,6 +22,7 @@ Module ClassFile
     ''' </summary>
     Friend objReader As System.IO.StreamWriter
     Friend version As String
+    Friend Levelsfolder As String
     '-------------Delete all AR Files------------
     Public Function Install_133() As String
         ' Inside one Try, the first DeleteFile that throws skips the rest of that block. For

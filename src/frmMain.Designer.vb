@@ -58,6 +58,7 @@ Partial Class frmMain
         Me.btn16patch = New System.Windows.Forms.ToolStripButton
         Me.Label5 = New System.Windows.Forms.Label
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.sblaunch = New System.Diagnostics.Process
         Me.TabControl1.SuspendLayout()
         Me.Login.SuspendLayout()
         Me.Credits.SuspendLayout()
@@ -462,5 +463,6 @@ Partial Class frmMain
 
     Friend WithEvents btn16patch As System.Windows.Forms.ToolStripButton
     Friend WithEvents btnFC As System.Windows.Forms.ToolStripButton
+    Friend WithEvents sblaunch As System.Diagnostics.Process
 
 End Class
