@@ -185,7 +185,7 @@ Public Class frmMain
         SaveSetting("FCLoader", "FarCry", "Install", ClassFile.FCInstall)
         SaveSetting("FCLoader", "FarCry", "Username", txtusername.Text)
         SaveSetting("FCLoader", "FarCry", "Password", txtpassword.Text)
-        SaveSetting("FCLoader", "FarCry", "CDkey", txtcdkey.Text)
+        SaveSetting("FCLoader", "FarCry", "CDKey", txtcdkey.Text)
         ClassFile.Username = txtusername.Text
         ClassFile.Password = txtpassword.Text
         ClassFile.CDKey = txtcdkey.Text
