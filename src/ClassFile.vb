@@ -26,18 +26,21 @@ Module ClassFile
     '-------------Delete all AR Files------------
     Public Function Install_133() As String
         ' Inside one Try, the first DeleteFile that throws skips the rest of that block. For
-        ' example, a missing xScripts_all.pak means the mp and sp files here are not deleted. Keep
+        ' example, a missing xScripts_mp.pak means the sp file after it is not deleted. Keep
         ' unrelated files in separate Try blocks so a missing file does not stop the others.
         Try
             ' With OnlyErrorDialogs, a failure can show a system error dialog to the user before
             ' the exception is caught. DeletePermanently bypasses the Recycle Bin.
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xScripts_all.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+        Catch ex As Exception
+        End Try
+        Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xScripts_mp.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xScripts_sp.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
         Catch ex As Exception
         End Try
-        ' Deleting the sp file again in its own Try means it is still attempted when the all or mp
-        ' delete above has already thrown.
+        ' Deleting the sp file again in its own Try means it is still attempted when the mp delete
+        ' above has already thrown.
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xScripts_sp.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
         Catch vx As Exception
@@ -129,10 +132,13 @@ Module ClassFile
     End Function
     '-------------Delete all AR Files------------
     Public Function Install_14() As String
-        ' The sp file is kept out of this block, so it is still deleted when the all or mp file is
-        ' missing.
+        ' The all, mp and sp files each have their own Try, so each is still deleted when another
+        ' is missing.
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xScripts_all.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+        Catch ex As Exception
+        End Try
+        Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xScripts_mp.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
         Catch ex As Exception
         End Try

@@ -26,8 +26,8 @@ Public Class InstallTests
         Assert.True(System.IO.File.Exists(folder & "keep.txt"))
         Assert.Equal("133", System.IO.File.ReadAllText(folder & "FCData\scripts.pak"))
         Assert.True(System.IO.File.Exists(folder & "from133.txt"))
-        ' xScripts_all.pak is missing: the block it leads stops before the mp file, the sp file has its own.
-        Assert.True(System.IO.File.Exists(folder & "FCData\xScripts_mp.pak"))
+        ' xScripts_all.pak is missing: the mp and sp files are deleted all the same.
+        Assert.False(System.IO.File.Exists(folder & "FCData\xScripts_mp.pak"))
         Assert.False(System.IO.File.Exists(folder & "FCData\xScripts_sp.pak"))
     End Sub
 
