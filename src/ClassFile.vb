@@ -124,9 +124,11 @@ Module ClassFile
         Try
             ' Overwrite True replaces files with the same name. Files in the install that are not
             ' in the source folder are left alone, which is why the deletes above are needed. If
-            ' the source folder is missing, nothing is copied and no error reaches the caller.
+            ' the source folder is missing or a file can't be written, the error's message is
+            ' returned; Nothing means the copy succeeded.
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\133", FCInstall, True)
         Catch wtfw13 As Exception
+            Return wtfw13.Message
         End Try
         Return Nothing
     End Function
@@ -215,9 +217,10 @@ Module ClassFile
         End Try
         Try
             ' Runs last for the same reason as in Install_133. Overwrite True replaces matching
-            ' files only.
+            ' files only. A failure returns the error's message, as there.
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\14", FCInstall, True)
         Catch wtfw13 As Exception
+            Return wtfw13.Message
         End Try
         Return Nothing
     End Function
@@ -226,6 +229,7 @@ Module ClassFile
         Try
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\XT3", FCInstall, True)
         Catch vx As Exception
+            Return vx.Message
         End Try
         Return Nothing
     End Function
@@ -235,6 +239,7 @@ Module ClassFile
         Try
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\XT4", FCInstall, True)
         Catch vx As Exception
+            Return vx.Message
         End Try
         Return Nothing
     End Function
@@ -245,16 +250,18 @@ Module ClassFile
         Try
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\16", FCInstall, True)
         Catch vx As Exception
+            Return vx.Message
         End Try
         Return Nothing
     End Function
     'Copy Garcy142
     Public Function Install_Garcy() As String
-        ' Overlay copy from the Garcy142 folder. A missing source folder is swallowed, and the
-        ' function still returns Nothing.
+        ' Overlay copy from the Garcy142 folder. A missing source folder returns the error's
+        ' message, and success returns Nothing.
         Try
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\Garcy142", FCInstall, True)
         Catch vx As Exception
+            Return vx.Message
         End Try
         Return Nothing
     End Function

@@ -98,7 +98,11 @@ Public Class frmMain
 
         'uninstall latest patches and install patch 1.33
         Me.Height = 80
-        ClassFile.Install_133()
+        Dim failed As String = ClassFile.Install_133()
+        If failed <> "" Then
+            MessageBox.Show(failed, "Patch 1.33 not installed", MessageBoxButtons.OK)
+            Exit Sub
+        End If
         SaveSetting("FCLoader", "FarCry", "Version", "1.33")
         ClassFile.version = "1.33"
         Me.Text = "FCLoader by Tormevex v5.1: " & ClassFile.version & " currently installed"
@@ -122,7 +126,11 @@ Public Class frmMain
     Private Sub btn14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn14.Click
         'uninstall latest patches and install patch 1.4
         Me.Height = 80
-        ClassFile.Install_14()
+        Dim failed As String = ClassFile.Install_14()
+        If failed <> "" Then
+            MessageBox.Show(failed, "Patch 1.4 not installed", MessageBoxButtons.OK)
+            Exit Sub
+        End If
         SaveSetting("FCLoader", "FarCry", "Version", "1.4")
         ClassFile.version = "1.4"
         Me.Text = "FCLoader by Tormevex v5.1: " & ClassFile.version & " currently installed"
@@ -141,8 +149,12 @@ Public Class frmMain
 
         'uninstall latest patches and install patch XT4
         Me.Height = 80
-        ClassFile.Install_14()
-        ClassFile.Install_XT4()
+        Dim failed As String = ClassFile.Install_14()
+        If failed = "" Then failed = ClassFile.Install_XT4()
+        If failed <> "" Then
+            MessageBox.Show(failed, "Patch XT4 not installed", MessageBoxButtons.OK)
+            Exit Sub
+        End If
         SaveSetting("FCLoader", "FarCry", "Version", "XT4")
         ClassFile.version = "XT4"
         Me.Text = "FCLoader by Tormevex v5.1: " & ClassFile.version & " currently installed"
@@ -163,8 +175,12 @@ Public Class frmMain
 
     Private Sub btn16patch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn16patch.Click
         Me.Height = 80
-        ClassFile.Install_14()
-        ClassFile.Install_16()
+        Dim failed As String = ClassFile.Install_14()
+        If failed = "" Then failed = ClassFile.Install_16()
+        If failed <> "" Then
+            MessageBox.Show(failed, "Patch 1.6 not installed", MessageBoxButtons.OK)
+            Exit Sub
+        End If
         SaveSetting("FCLoader", "FarCry", "Version", "1.6")
         ClassFile.version = "1.6"
         Me.Text = "FCLoader by Tormevex v5.1: " & ClassFile.version & " currently installed"
@@ -198,8 +214,12 @@ Public Class frmMain
 
         'uninstall latest patches and install patch XT3
         Me.Height = 80
-        ClassFile.Install_14()
-        ClassFile.Install_XT3()
+        Dim failed As String = ClassFile.Install_14()
+        If failed = "" Then failed = ClassFile.Install_XT3()
+        If failed <> "" Then
+            MessageBox.Show(failed, "Patch XT3 not installed", MessageBoxButtons.OK)
+            Exit Sub
+        End If
         SaveSetting("FCLoader", "FarCry", "Version", "XT3")
         ClassFile.version = "XT3"
         Me.Text = "FCLoader by Tormevex v5.1: " & ClassFile.version & " currently installed"

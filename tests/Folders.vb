@@ -22,7 +22,7 @@ Public MustInherit Class Folders
         System.IO.File.WriteAllText(file, text)
     End Sub
 
-    ''' <summary>Runs action and clicks button on the first modal box it opens; returns that box's caption.</summary>
+    ''' <summary>Runs action and clicks button on each modal box it opens; returns the first box's caption.</summary>
     Protected Shared Function Answer(ByVal button As String, ByVal action As Action) As String
         Dim caption As String = Nothing
         Dim timer As New Timer With {.Interval = 100}
@@ -32,15 +32,17 @@ Public MustInherit Class Folders
                     If TypeOf box Is frmMain Then Continue For
                     Dim found As Control() = box.Controls.Cast(Of Control).Where(Function(c) c.Text = button).ToArray()
                     If found.Length = 0 Then Continue For
-                    timer.Stop()
-                    caption = box.Text
+                    If caption Is Nothing Then caption = box.Text
                     CType(found(0), Button).PerformClick()
                     Exit For
                 Next
             End Sub
         timer.Start()
-        action()
-        timer.Dispose()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
         Return caption
     End Function
 

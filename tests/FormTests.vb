@@ -101,6 +101,20 @@ Public Class FormTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("1.33")>
+    <InlineData("1.4")>
+    Public Sub InstallWithoutPatchFolderSaysSoAndKeepsVersion(ByVal patch As String)
+        SaveSetting("FCLoader", "FarCry", "Install", Install("FCData\scripts.pak"))
+        SaveSetting("FCLoader", "FarCry", "Version", "XT4")
+        Using form As frmMain = Start()
+            ClassFile.MyAppPath = Root
+            Dim button As ToolStripButton = If(patch = "1.33", form.btn133, form.btn14)
+            Assert.Equal("Patch " & patch & " not installed", Answer("OK", AddressOf button.PerformClick))
+            Assert.Equal("XT4", GetSetting("FCLoader", "FarCry", "Version", ""))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RunStartsTheGameWithTheLogin()
         Dim folder As String = Install()
