@@ -118,7 +118,11 @@ Public Class frmMain
             Me.Height = 80
             sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
-            Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Try
+                Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message & ": " & sblaunch.StartInfo.FileName, "FarCry not started", MessageBoxButtons.OK)
+            End Try
         End If
 
     End Sub
@@ -141,7 +145,11 @@ Public Class frmMain
             Me.Height = 80
             sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
-            Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Try
+                Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message & ": " & sblaunch.StartInfo.FileName, "FarCry not started", MessageBoxButtons.OK)
+            End Try
         End If
     End Sub
 
@@ -166,7 +174,11 @@ Public Class frmMain
             Me.Height = 80
             sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
-            Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Try
+                Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message & ": " & sblaunch.StartInfo.FileName, "FarCry not started", MessageBoxButtons.OK)
+            End Try
             
         End If
 
@@ -192,7 +204,11 @@ Public Class frmMain
             Me.Height = 80
             sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
-            Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Try
+                Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message & ": " & sblaunch.StartInfo.FileName, "FarCry not started", MessageBoxButtons.OK)
+            End Try
         End If
     End Sub
 
@@ -231,7 +247,11 @@ Public Class frmMain
             Me.Height = 80
             sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
-            Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Try
+                Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message & ": " & sblaunch.StartInfo.FileName, "FarCry not started", MessageBoxButtons.OK)
+            End Try
         End If
 
     End Sub
@@ -266,14 +286,22 @@ Public Class frmMain
         'loads the active version of farcry, multiplayer mode.
         sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
         sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
-        Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+        Try
+            Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & ": " & sblaunch.StartInfo.FileName, "FarCry not started", MessageBoxButtons.OK)
+        End Try
 
     End Sub
 
     Private Sub btnFC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFC.Click
         sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
         sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
-        Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+        Try
+            Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & ": " & sblaunch.StartInfo.FileName, "FarCry not started", MessageBoxButtons.OK)
+        End Try
     End Sub
 
     Private Sub BtnFindFC_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFindFC.Click
