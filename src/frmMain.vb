@@ -322,7 +322,7 @@ Public Class frmMain
             lblfcinstall.Text = ClassFile.FCInstall
 
         End If
-        If FolderBrowserDialog1.SelectedPath = "" Then
+        If ClassFile.FCInstall = "" Then
             btn133.Enabled = False
             btn14.Enabled = False
             btnxt3.Enabled = False

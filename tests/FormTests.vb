@@ -54,8 +54,9 @@ Public Class FormTests
     <Fact>
     Public Sub FindFolderSavesItWithBackslash()
         Dim folder As String = Install().TrimEnd("\"c)
-        SaveSetting("FCLoader", "FarCry", "Install", folder & "\")
-        Using form As frmMain = Start()
+        Dim form As frmMain = Nothing
+        Answer("OK", Sub() form = Start())
+        Using form
             form.FolderBrowserDialog1.SelectedPath = ""
             Answer("Cancel", AddressOf form.BtnFindFC.PerformClick)
             Assert.All(ButtonsEnabled(form), Sub(enabled) Assert.False(enabled))
