@@ -43,22 +43,22 @@ Module ClassFile
         ' above has already thrown.
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xScripts_sp.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch vx As Exception
+        Catch ex As Exception
         End Try
         Try
             ' DeleteAllContents removes the folder together with all its subfolders. If the folder
             ' does not exist, the exception is swallowed and the install continues.
             My.Computer.FileSystem.DeleteDirectory(FCInstall & "Levels\mp_jungle", Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
-        Catch d As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\scripts.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch q As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\sounds1.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\textures2.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch tx As Exception
+        Catch ex As Exception
         End Try
         Try
             ' Any of these DLLs being absent skips every later entry in this list. The remaining
@@ -82,12 +82,12 @@ Module ClassFile
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\xrenderd3d9.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\xrendernull.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\xrenderogl.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch rtfg As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "CurrentVersion.txt", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "fcsplash.bmp", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch qx As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\xxxx_dummy!_x.txt", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
@@ -95,29 +95,29 @@ Module ClassFile
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\libmysql.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\zlib1.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\unrar.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch twlf As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xt_v4.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch wtfg5 As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xt_v3.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch wtfg6 As Exception
+        Catch ex As Exception
         End Try
         Try
             ' Removes the whole profile folder and everything in it, so nothing under it survives
             ' an install of this version.
             My.Computer.FileSystem.DeleteDirectory(FCInstall & "xtProfiles", Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
-        Catch wtfg19 As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\SCRIPTS141.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch w13ef As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\Scripts142.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch wtf As Exception
+        Catch ex As Exception
         End Try
         ' The copy must come after all deletes. Otherwise a delete of a name the new version also
         ' ships, such as scripts.pak, would remove the freshly copied file.
@@ -127,8 +127,8 @@ Module ClassFile
             ' the source folder is missing or a file can't be written, the error's message is
             ' returned; Nothing means the copy succeeded.
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\133", FCInstall, True)
-        Catch wtfw13 As Exception
-            Return wtfw13.Message
+        Catch ex As Exception
+            Return ex.Message
         End Try
         Return Nothing
     End Function
@@ -146,20 +146,20 @@ Module ClassFile
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xScripts_sp.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch vx As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteDirectory(FCInstall & "Levels\mp_jungle", Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
-        Catch d As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\scripts.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch q As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\sounds1.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\textures2.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch tx As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\cry3dengine.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
@@ -180,12 +180,12 @@ Module ClassFile
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\xrenderd3d9.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\xrendernull.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\xrenderogl.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch rtfg As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "CurrentVersion.txt", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "fcsplash.bmp", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch qx As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\xxxx_dummy!_x.txt", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
@@ -193,34 +193,34 @@ Module ClassFile
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\libmysql.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\zlib1.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
             My.Computer.FileSystem.DeleteFile(FCInstall & "Bin32\unrar.dll", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch twlf As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xt_v4.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch wtfg5 As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\xt_v3.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch wtfg6 As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteDirectory(FCInstall & "xtProfiles", Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
-        Catch wtfg19 As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\SCRIPTS141.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch w13ef As Exception
+        Catch ex As Exception
         End Try
         Try
             My.Computer.FileSystem.DeleteFile(FCInstall & "FCData\Scripts142.pak", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
-        Catch wtf As Exception
+        Catch ex As Exception
         End Try
         Try
             ' Runs last for the same reason as in Install_133. Overwrite True replaces matching
             ' files only. A failure returns the error's message, as there.
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\14", FCInstall, True)
-        Catch wtfw13 As Exception
-            Return wtfw13.Message
+        Catch ex As Exception
+            Return ex.Message
         End Try
         Return Nothing
     End Function
@@ -228,8 +228,8 @@ Module ClassFile
     Public Function Install_XT3() As String
         Try
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\XT3", FCInstall, True)
-        Catch vx As Exception
-            Return vx.Message
+        Catch ex As Exception
+            Return ex.Message
         End Try
         Return Nothing
     End Function
@@ -238,8 +238,8 @@ Module ClassFile
         ' No cleanup step, like Install_XT3. The result depends on what was installed before.
         Try
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\XT4", FCInstall, True)
-        Catch vx As Exception
-            Return vx.Message
+        Catch ex As Exception
+            Return ex.Message
         End Try
         Return Nothing
     End Function
@@ -249,8 +249,8 @@ Module ClassFile
         ' and Install_14 clean up.
         Try
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\16", FCInstall, True)
-        Catch vx As Exception
-            Return vx.Message
+        Catch ex As Exception
+            Return ex.Message
         End Try
         Return Nothing
     End Function
@@ -260,8 +260,8 @@ Module ClassFile
         ' message, and success returns Nothing.
         Try
             My.Computer.FileSystem.CopyDirectory(MyAppPath & "\Garcy142", FCInstall, True)
-        Catch vx As Exception
-            Return vx.Message
+        Catch ex As Exception
+            Return ex.Message
         End Try
         Return Nothing
     End Function
@@ -274,7 +274,7 @@ Module ClassFile
             objReader.WriteLine(errortxt)
             objReader.NewLine = True
             objReader.Close()
-        Catch vx As Exception
+        Catch ex As Exception
         End Try
         Return Nothing
     End Function
@@ -288,7 +288,7 @@ Module ClassFile
             objReader.WriteLine(errortxt2)
             objReader.NewLine = True
             objReader.Close()
-        Catch vx As Exception
+        Catch ex As Exception
         End Try
         Return Nothing
     End Function
