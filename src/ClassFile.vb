@@ -20,7 +20,7 @@ Module ClassFile
     ''' Both log functions reuse this one field. Each call opens a new writer over it and closes it
     ''' before returning.
     ''' </summary>
-    Friend objReader As System.IO.StreamWriter
+    Friend objWriter As System.IO.StreamWriter
     Friend version As String
     Friend Levelsfolder As String
     '-------------Delete all AR Files------------
@@ -270,10 +270,10 @@ Module ClassFile
         Try
             ' The single-path StreamWriter constructor truncates an existing file or creates a new
             ' one.
-            objReader = New System.IO.StreamWriter(MyAppPath & "\Errorlog.txt")
-            objReader.WriteLine(errortxt)
-            objReader.NewLine = True
-            objReader.Close()
+            objWriter = New System.IO.StreamWriter(MyAppPath & "\Errorlog.txt")
+            objWriter.WriteLine(errortxt)
+            objWriter.NewLine = True
+            objWriter.Close()
         Catch ex As Exception
         End Try
         Return Nothing
@@ -284,10 +284,10 @@ Module ClassFile
             ' Append True keeps existing text and creates the file if it is absent. A failure to
             ' open it, for example when the folder is read-only, is swallowed and the message is
             ' lost.
-            objReader = New System.IO.StreamWriter(MyAppPath & "\Errorlog.txt", True)
-            objReader.WriteLine(errortxt2)
-            objReader.NewLine = True
-            objReader.Close()
+            objWriter = New System.IO.StreamWriter(MyAppPath & "\Errorlog.txt", True)
+            objWriter.WriteLine(errortxt2)
+            objWriter.NewLine = True
+            objWriter.Close()
         Catch ex As Exception
         End Try
         Return Nothing
