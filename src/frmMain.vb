@@ -7,7 +7,7 @@ Public Class frmMain
         Me.Focus()
     End Sub
 
-    Private Function AfterSaved()
+    Private Sub AfterSaved()
 
         Try
             ClassFile.FCInstall = GetSetting("FCLoader", "FarCry", "Install", "")
@@ -80,7 +80,7 @@ Public Class frmMain
             Me.Text = "FCLoader by Tormevex v5.1: Patch " & ClassFile.version & " currently installed"
         End If
         Levelsfolder = ClassFile.FCInstall & "Levels"
-    End Function
+    End Sub
 
     Private Sub TBtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
