@@ -116,7 +116,7 @@ Public Class frmMain
         End If
         If MessageBox.Show("Do you want to run FarCry?", "Patch 1.33 now installed", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.OK Then
             Me.Height = 80
-            sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
+            sblaunch.StartInfo.Arguments = " " & ControlChars.Quote & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & ControlChars.Quote
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
             Try
                 Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
@@ -143,7 +143,7 @@ Public Class frmMain
 
         If MessageBox.Show("Do you want to run FarCry?", "Patch 1.4 now installed", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.OK Then
             Me.Height = 80
-            sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
+            sblaunch.StartInfo.Arguments = " " & ControlChars.Quote & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & ControlChars.Quote
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
             Try
                 Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
@@ -172,7 +172,7 @@ Public Class frmMain
 
         If MessageBox.Show("Do you want to run FarCry?", "Patch XT4 now installed", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.OK Then
             Me.Height = 80
-            sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
+            sblaunch.StartInfo.Arguments = " " & ControlChars.Quote & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & ControlChars.Quote
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
             Try
                 Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
@@ -202,7 +202,7 @@ Public Class frmMain
 
         If MessageBox.Show("Do you want to run FarCry?", "Patch 1.6 now installed", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.OK Then
             Me.Height = 80
-            sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
+            sblaunch.StartInfo.Arguments = " " & ControlChars.Quote & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & ControlChars.Quote
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
             Try
                 Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
@@ -245,7 +245,7 @@ Public Class frmMain
 
         If MessageBox.Show("Do you want to run FarCry?", "Patch XT3 now installed", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.OK Then
             Me.Height = 80
-            sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
+            sblaunch.StartInfo.Arguments = " " & ControlChars.Quote & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & ControlChars.Quote
             sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
             Try
                 Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
@@ -284,7 +284,7 @@ Public Class frmMain
 
     Private Sub PlayFarCryMultiplayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'loads the active version of farcry, multiplayer mode.
-        sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
+        sblaunch.StartInfo.Arguments = " " & ControlChars.Quote & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & ControlChars.Quote
         sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
         Try
             Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
@@ -295,7 +295,7 @@ Public Class frmMain
     End Sub
 
     Private Sub btnFC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFC.Click
-        sblaunch.StartInfo.Arguments = " " & Chr(34) & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & Chr(34)
+        sblaunch.StartInfo.Arguments = " " & ControlChars.Quote & "ubilogin " & ClassFile.Username & " " & ClassFile.Password & ControlChars.Quote
         sblaunch.StartInfo.FileName = ClassFile.FCInstall & "Bin32\FarCry.exe"
         Try
             Diagnostics.Process.Start(sblaunch.StartInfo.FileName, sblaunch.StartInfo.Arguments)
